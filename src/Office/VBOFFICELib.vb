@@ -130,6 +130,17 @@ Namespace Office
     End Interface
 
     ''' <summary>
+    ''' Early-bound view of the controls on a command bar, the type of CommandBar.Controls. Nothing
+    ''' here calls a member of it, so it declares none.
+    ''' </summary>
+    <System.Runtime.InteropServices.ComImportAttribute()> _
+    <System.Runtime.InteropServices.Guid("000C0306-0000-0000-C000-000000000046")> _
+    <System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FDual Or System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)> _
+    Public Interface CommandBarControls
+
+    End Interface
+
+    ''' <summary>
     ''' Early-bound view of a control on a command bar. Member order must match the vtable, as in
     ''' CommandBar. This interface is not FNonExtensible, so its IDispatch may report members beyond
     ''' those declared here.
