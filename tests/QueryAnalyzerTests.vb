@@ -136,8 +136,8 @@ Public Class QueryAnalyzerTests
         Assert.Equal({"Kunden", "Orte", "qLoeschen", "qMeier", "qOrte"}, Names(frm))
         Choose(frm, "qLoeschen")
         Assert.Equal("DELETE * FROM Kunden WHERE ID = 2", frm.Controls("txtSQL").Text)
-        Choose(frm, "qOrte")
-        Assert.Equal("SELECT Ort FROM Orte", frm.Controls("txtSQL").Text)
+        Choose(frm, "qMeier")
+        Assert.Equal("SELECT Name FROM Kunden WHERE ID = 1", frm.Controls("txtSQL").Text)
     End Sub
 
     <Fact>
