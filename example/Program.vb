@@ -12,7 +12,7 @@ Module Program
         objAccess.OpenCurrentDatabase(IO.Path.GetFullPath(args(0)))
         objConnect.OnConnection(objAccess, QueryAnalyzer.Extensibility.ext_ConnectMode.ext_cm_Startup, Nothing, Nothing)
 
-        strOnAction = XDocument.Parse(objConnect.GetCustomUI("Microsoft.Access.Database")).Descendants().First(Function(x) x.Attribute("onAction") IsNot Nothing).Attribute("onAction").Value
+        strOnAction = XDocument.Parse(objConnect.GetCustomUI("Microsoft.Access.Database")).Descendants().Attributes("onAction").Single().Value
         CallByName(objConnect, strOnAction, CallType.Method, New Object() {Nothing})
 
         Application.Run(Application.OpenForms(0))
