@@ -70,12 +70,12 @@ Public Class frmQueryAnalyzer
         Dim strConnString As String
 
         Dim objCmdNew As OleDbCommand
-        Dim objConnNew As OleDbConnection
+        Dim objConnNew As OleDbConnection = Nothing
         Dim objDaNew As OleDbDataAdapter
         Dim objResultNew As DataSet
 
         Dim objCmd As OleDbCommand
-        Dim objConn As OleDbConnection
+        Dim objConn As OleDbConnection = Nothing
 
         Try
             strSQLAbfrage = FullTrim(txtSQL.Text)
@@ -112,8 +112,8 @@ Public Class frmQueryAnalyzer
                             strMeldung = "Zu aktualisierende Datensätze:"
                             strSQLNew = SelectFromUpdate(strSQLAbfrage)
                         Case "DELETE"
-                            strMeldungIntro = "Zu löschende Datensätze:"
-                            strMeldung = "Gelöschte Datensätze:"
+                            strMeldungIntro = "Gelöschte Datensätze:"
+                            strMeldung = "Zu löschende Datensätze:"
                             strSQLNew = SelectFromDelete(strSQLAbfrage)
                         ' This case is reached only for SELECT ... INTO, because plain select
                         ' queries were handled above.
@@ -135,7 +135,7 @@ Public Class frmQueryAnalyzer
                     objDaNew.Fill(objResultNew, "Query")
                     objConnNew.Close()
 
-                    txtMeldung.Text = "Ergebnis:"
+                    txtMeldung.Text = strMeldung
 
                     ctlDataGridView.DataSource = objResultNew
                     ctlDataGridView.DataMember = "Query"
@@ -154,6 +154,9 @@ Public Class frmQueryAnalyzer
             End If
         Catch exc As Exception
             MsgBox(exc.ToString)
+        Finally
+            If Not objConnNew Is Nothing Then objConnNew.Close()
+            If Not objConn Is Nothing Then objConn.Close()
         End Try
     End Sub
 
@@ -170,16 +173,16 @@ Public Class frmQueryAnalyzer
 
         strAbfragestring = strSQL
 
-        lngPos = InStr(1, strAbfragestring, "UPDATE ", vbBinaryCompare)
-        lngPosSet = InStr(lngPos, strAbfragestring, "SET", vbBinaryCompare)
-        ' The table is the text between "UPDATE " and the first "SET", matched case-sensitively.
-        ' "UPDATE Kunden SET Ort='X' WHERE ID=3" gives Mid(s, 8, 7) = "Kunden " and then "SELECT *
+        lngPos = InStr(1, strAbfragestring, "UPDATE ", vbTextCompare)
+        lngPosSet = InStr(lngPos, strAbfragestring, " SET ", vbTextCompare)
+        ' The table is the text between "UPDATE " and the first " SET ", in any case.
+        ' "UPDATE Kunden SET Ort='X' WHERE ID=3" gives Mid(s, 8, 6) = "Kunden" and then "SELECT *
         ' FROM Kunden  WHERE ID=3".
         strTable = Mid(strAbfragestring, lngPos + Len("UPDATE "), lngPosSet - lngPos - Len("UPDATE "))
 
-        ' Everything from the first upper-case "WHERE " on is kept. Without one, the preview
-        ' covers the whole table.
-        lngPos = InStr(1, strAbfragestring, "WHERE ", vbBinaryCompare)
+        ' Everything from the first " WHERE " on is kept. Without one, the preview covers the
+        ' whole table.
+        lngPos = InStr(1, strAbfragestring, " WHERE ", vbTextCompare)
 
         If lngPos > 0 Then
             strWhere = Mid(strAbfragestring, lngPos)
@@ -198,9 +201,9 @@ Public Class frmQueryAnalyzer
         Dim strAbfrage As String
 
         strAbfrage = strSQL
-        ' Removes every asterisk, so "DELETE * FROM T" and "DELETE FROM T" both become "SELECT *
-        ' FROM T" or "SELECT * FROM T".
-        strAbfrage = Replace(strAbfrage, "*", "")
+        ' Removes the asterisk after DELETE, so "DELETE * FROM T" and "DELETE FROM T" both become
+        ' "SELECT * FROM T".
+        strAbfrage = Replace(strAbfrage, "DELETE * ", "DELETE ", , , vbTextCompare)
         strAbfrage = Replace(strAbfrage, "DELETE ", "SELECT * ", , , vbTextCompare)
 
         SelectFromDelete = strAbfrage
@@ -220,7 +223,7 @@ Public Class frmQueryAnalyzer
         strAbfrage = strSQL
 
         'Falls eine Abfrage übergeben wurde, nur den Select-Teil nehmen
-        If InStr(1, strAbfrage, " SELECT ", vbBinaryCompare) > 0 Then
+        If InStr(1, strAbfrage, " SELECT ", vbTextCompare) > 0 Then
             strAbfrage = Mid(strAbfrage, InStr(1, strAbfrage, "SELECT ", vbTextCompare))
         Else
             'Sonst Feldlisten erzeugen
@@ -270,11 +273,11 @@ Public Class frmQueryAnalyzer
 
         strAbfrage = strSQL
 
-        lngPos1 = InStr(1, strAbfrage, "INTO", vbBinaryCompare)
-        lngPos2 = InStr(lngPos1, strAbfrage, "FROM", vbBinaryCompare)
+        lngPos1 = InStr(1, strAbfrage, " INTO ", vbTextCompare)
+        lngPos2 = InStr(lngPos1, strAbfrage, " FROM ", vbTextCompare)
 
-        ' "SELECT a, b INTO Neu FROM T" becomes "SELECT a, b  FROM T". INTO and FROM must be upper
-        ' case.
+        ' "SELECT a, b INTO Neu FROM T" becomes "SELECT a, b  FROM T". INTO and FROM may be in
+        ' any case.
         strAbfrage = strAbfrage.Substring(0, lngPos1 - 1) & " " & Mid(strAbfrage, lngPos2)
 
         SelectFromSelectInto = strAbfrage
@@ -320,11 +323,11 @@ Public Class frmQueryAnalyzer
 
                     strSQL = "SELECT "
                     For Each objFieldDef In objTableDef.Fields
-                        strSQL = strSQL & objFieldDef.Name & ", "
+                        strSQL = strSQL & "[" & objFieldDef.Name & "], "
                     Next
                     strSQL = strSQL.Substring(0, Len(strSQL) - 2)
 
-                    strSQL = strSQL & " FROM " & strName
+                    strSQL = strSQL & " FROM [" & strName & "]"
                     txtSQL.Text = strSQL
                 End If
             Case 5 'Abfrage

@@ -106,7 +106,7 @@ Public Class QueryAnalyzerTests
         Choose(frm, "qOrte")
         Assert.Equal("SELECT Ort FROM Orte", frm.Controls("txtSQL").Text)
         Choose(frm, "Kunden")
-        Assert.Equal("SELECT ID, Name, Ort FROM Kunden", frm.Controls("txtSQL").Text)
+        Assert.Equal("SELECT [ID], [Name], [Ort] FROM [Kunden]", frm.Controls("txtSQL").Text)
     End Sub
 
     <Fact>
@@ -152,6 +152,8 @@ Public Class QueryAnalyzerTests
         Assert.Equal("Schulz", Grid(frm).Single()("Name"))
         Press(frm, "cmdTesten", "DELETE * FROM Kunden WHERE ID = 1")
         Assert.Equal("Meier", Grid(frm).Single()("Name"))
+        Press(frm, "cmdTesten", "DELETE * FROM Kunden WHERE ID * 2 = 4")
+        Assert.Equal("Schulz", Grid(frm).Single()("Name"))
         Press(frm, "cmdTesten", "SELECT Name INTO Namen FROM Kunden")
         Assert.Equal(2, Grid(frm).Length)
 

@@ -59,11 +59,11 @@ Namespace Office
         Sub Delete()
 
         ''' <summary>
-        ''' Skips 2 vtable slots between Delete and Index. Late-bound calls use the DispIds, but
+        ''' Skips 5 vtable slots between Delete and Index. Late-bound calls use the DispIds, but
         ''' early-bound calls depend on this gap.
         ''' </summary>
         <System.Runtime.CompilerServices.SpecialNameAttribute()> _
-        Sub _VtblGap26_2()
+        Sub _VtblGap26_5()
 
         <System.Runtime.InteropServices.DispIdAttribute(1610874890)> _
         ReadOnly Property Index() As System.Int32
