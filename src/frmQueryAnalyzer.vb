@@ -8,13 +8,10 @@ Public Class frmQueryAnalyzer
     End Sub
 
     Private Sub cmdSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSpeichern.Click
-        Dim objConnection As ADODB.Connection
         Dim objCommand As ADODB.Command
         Dim objCatalog As ADOX.Catalog
         Dim strSQL As String
         Dim strAbfragename As String
-
-        objConnection = objAccess.CurrentProject.Connection
 
         strSQL = txtSQL.Text
         strAbfragename = InputBox("Bitte geben Sie einen Abfragenamen ein.")
@@ -315,7 +312,7 @@ Public Class frmQueryAnalyzer
         ' Types other than 1 or 5 leave txtSQL unchanged.
         Select Case cboObjekte.SelectedValue
             Case 1 'Tabelle
-                strName = cboObjekte.Text.ToString
+                strName = cboObjekte.Text
                 If Len(strName) > 0 Then
                     db = objAccess.CurrentDb
 
